@@ -576,9 +576,9 @@ Public Class Mainform
             Else
                 space = appsArray(2)
             End If
-            ' The dot is replaced by a comma before the text is converted to a number, so the
-            ' conversion depends on the current culture's decimal separator.
-            space = space.Replace(".", ",")
+            ' The dot is replaced by the current culture's decimal separator, so the text converts
+            ' to the same number whatever the culture.
+            space = space.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
             ' Scales to MB: G is multiplied by 1024 and rounded, M is kept, K is divided by 1024
             ' and rounded. For example "2G" gives 2048 and "2048K" gives 2. A value with no unit
             ' letter is returned unchanged.
@@ -613,7 +613,7 @@ Public Class Mainform
 
             ' Uses the first connected device again, which may differ from the one shown on the
             ' form. StopTransfer is checked before and after each item.
-            For Each lvi As ListViewItem In ListViewapk.Items
+            For Each lvi As ListViewItem In ListViewapk.Items.Cast(Of ListViewItem).ToList()
 
                 If StopTransfer Then
                     Exit For
@@ -733,6 +733,26 @@ Public Class Mainform
             My.Settings.set_autotransfer = True
         Else
             My.Settings.set_autotransfer = False
+        End If
+    End Sub
+
+    Private Sub chk_autoclear_CheckedChanged(sender As Object, e As EventArgs) Handles chk_autoclear.CheckedChanged
+        If chk_autoclear.Checked = True Then
+            My.Settings.set_autoclear = True
+        Else
+            My.Settings.set_autoclear = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Click rather than CheckedChanged: the designer checks this box while the form is built, and
+    ''' CheckedChanged would then overwrite the saved choice before GetSettings reads it.
+    ''' </summary>
+    Private Sub chk_confirmdel_Click(sender As Object, e As EventArgs) Handles chk_confirmdel.Click
+        If chk_confirmdel.Checked = True Then
+            My.Settings.set_confirmdelete = True
+        Else
+            My.Settings.set_confirmdelete = False
         End If
     End Sub
 
