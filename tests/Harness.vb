@@ -39,12 +39,11 @@ Public Class Harness
 
     ''' <summary>Starts the program as its entry point does, on a thread of its own; hands back its main form once loaded.</summary>
     Public Shared Function StartProgram(ByRef program As Thread) As Mainform
-        Dim others As List(Of Mainform) = Application.OpenForms.OfType(Of Mainform).ToList()
         program = New Thread(Sub() GetType(Mainform).Assembly.EntryPoint.Invoke(Nothing, {New String() {}}))
         program.Start()
         Dim form As Mainform = Nothing
         Eventually(Function()
-                       form = Application.OpenForms.OfType(Of Mainform).Except(others).FirstOrDefault()
+                       form = Application.OpenForms.OfType(Of Mainform).FirstOrDefault()
                        Return form IsNot Nothing AndAlso form.Invoke(Function() form.com_dest.SelectedIndex >= 0)
                    End Function)
         Return form
@@ -114,7 +113,9 @@ Public Class Harness
                                            End Function)
     End Function
 
+    ''' <summary>Closes the test's main forms, whose closing would otherwise cancel a later Exit, and drops its phone.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        Application.OpenForms.OfType(Of Mainform).ToList().ForEach(Sub(form) form.Dispose())
         If Directory.Exists(Phone) Then Directory.Delete(Phone, True)
     End Sub
 End Class
