@@ -58,7 +58,7 @@ Partial Class ShowProgress
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(220, 82)
+        Me.ClientSize = New System.Drawing.Size(220, 90)
         Me.ControlBox = False
         Me.Controls.Add(Me.but_stop)
         Me.Controls.Add(Me.lab_count)

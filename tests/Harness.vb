@@ -113,9 +113,16 @@ Public Class Harness
                                            End Function)
     End Function
 
-    ''' <summary>Closes the test's main forms, whose closing would otherwise cancel a later Exit, and drops its phone.</summary>
+    ''' <summary>
+    ''' Disposes the test's windows (a main form left open would cancel a later Exit) and has their
+    ''' GDI+ objects finalized now rather than while a later test draws: libgdiplus is not thread-safe.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Application.OpenForms.OfType(Of Mainform).ToList().ForEach(Sub(form) form.Dispose())
+        My.Forms.Mainform = Nothing
+        My.Forms.log = Nothing
+        My.Forms.About = Nothing
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If Directory.Exists(Phone) Then Directory.Delete(Phone, True)
     End Sub
 End Class

@@ -42,19 +42,21 @@ Public Class PhoneTests
 
     <Fact>
     Public Sub GetSpaceScalesGMAndKToMB()
-        Dim form As New Mainform
         File.WriteAllBytes(OnPhone("/data/notes.db"), New Byte(700 * 1024 - 1) {})
-        Assert.Equal(1536.0, CDbl(form.GetSpace("system", "total")))
-        Assert.Equal(723.6, CDbl(form.GetSpace("system", "free")))
-        Assert.Equal(1.0, CDbl(form.GetSpace("data", "used")))
+        Using form As New Mainform
+            Assert.Equal(1536.0, CDbl(form.GetSpace("system", "total")))
+            Assert.Equal(723.6, CDbl(form.GetSpace("system", "free")))
+            Assert.Equal(1.0, CDbl(form.GetSpace("data", "used")))
+        End Using
     End Sub
 
     <Fact>
     Public Sub GetSpaceFindsTheExternalCardByAndroidVersion()
-        Dim form As New Mainform
         SetProp("stub.df./extSdCard", "2147483648")
         SetProp("stub.df./mnt/sdcard/external_sd", "3221225472")
         SetProp("stub.df./mnt/emmc", "4294967296")
-        Assert.Equal({"2048", "3072", "4096", "4096"}, {"4.1.2", "2.3.6", "4.0.4", "5.0"}.Select(Function(v) form.GetSpace("extsd", "total", v)).ToArray())
+        Using form As New Mainform
+            Assert.Equal({"2048", "3072", "4096", "4096"}, {"4.1.2", "2.3.6", "4.0.4", "5.0"}.Select(Function(v) form.GetSpace("extsd", "total", v)).ToArray())
+        End Using
     End Sub
 End Class
