@@ -36,6 +36,7 @@ Public Class Mainform
     ''' </summary>
     Private Sub Mainform_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If DoReallyExit Then
+            NotifyIcon1.Dispose()
         Else
             Me.WindowState = FormWindowState.Minimized
             e.Cancel = True
@@ -614,6 +615,7 @@ Public Class Mainform
             ' Uses the first connected device again, which may differ from the one shown on the
             ' form. StopTransfer is checked before and after each item.
             For Each lvi As ListViewItem In ListViewapk.Items.Cast(Of ListViewItem).ToList()
+                transferedok = False
 
                 If StopTransfer Then
                     Exit For

@@ -46,12 +46,13 @@ Public Class TransferTests
         form.rad_apkinstall.Checked = True
         form.chk_installsystem.Checked = True
         form.but_remount.PerformClick()
-        Drop(form, LocalFile("My Game.apk", 100), LocalFile("Tool.apk", 100))
+        Drop(form, LocalFile("Tool.apk", 100), LocalFile("My Game.apk", 100), LocalFile("Kit.apk", 100))
         Dim refusal As Task(Of String) = Answer(DialogResult.OK)
         form.but_transfer.PerformClick()
         Assert.Equal("No spaces allowed in system APK files", refusal.Result)
         Assert.False(File.Exists(OnPhone("/system/app/My Game.apk")))
         Assert.True(File.Exists(OnPhone("/system/app/Tool.apk")))
+        Assert.Equal({True, False, True}, form.ListViewapk.Items.Cast(Of ListViewItem).Select(Function(row) row.Checked))
     End Sub
 
     <Fact>
