@@ -37,17 +37,33 @@ Public Class Harness
         Return My.Forms.Mainform
     End Function
 
-    ''' <summary>Starts the program as its entry point does, on a thread of its own; hands back its main form once loaded.</summary>
-    Public Shared Function StartProgram(ByRef program As Thread) As Mainform
-        program = New Thread(Sub() GetType(Mainform).Assembly.EntryPoint.Invoke(Nothing, {New String() {}}))
-        program.Start()
-        Dim form As Mainform = Nothing
-        Eventually(Function()
-                       form = Application.OpenForms.OfType(Of Mainform).FirstOrDefault()
-                       Return form IsNot Nothing AndAlso form.Invoke(Function() form.com_dest.SelectedIndex >= 0)
-                   End Function)
-        Return form
-    End Function
+    ''' <summary>True while RunProgram's program runs.</summary>
+    Public Shared ProgramRunning As Boolean
+
+    ''' <summary>
+    ''' Runs the program through its entry point on this thread, the one every window of the tests
+    ''' runs on (Mono may post Exit's quit message to that thread), while act drives the loaded main
+    ''' form from another thread; ends the program and fails if it still runs 30 s after act.
+    ''' </summary>
+    Public Shared Sub RunProgram(ByVal act As Action(Of Mainform))
+        Dim driving As Task = Task.Run(Sub()
+                                           Dim form As Mainform = Nothing
+                                           Eventually(Function()
+                                                          form = Application.OpenForms.OfType(Of Mainform).FirstOrDefault()
+                                                          Return form IsNot Nothing AndAlso form.Invoke(Function() form.com_dest.SelectedIndex >= 0)
+                                                      End Function)
+                                           Try
+                                               act(form)
+                                               Assert.True(Eventually(Function() Not ProgramRunning), "The program did not end.")
+                                           Finally
+                                               If ProgramRunning Then form.Invoke(Sub() Application.ExitThread())
+                                           End Try
+                                       End Sub)
+        ProgramRunning = True
+        GetType(Mainform).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+        ProgramRunning = False
+        driving.GetAwaiter().GetResult()
+    End Sub
 
     ''' <summary>Waits up to 30 s for the condition to hold, and tells whether it did.</summary>
     Public Shared Function Eventually(ByVal condition As Func(Of Boolean)) As Boolean
