@@ -43,7 +43,7 @@ Public Class Harness
     ''' <summary>
     ''' Runs the program through its entry point on this thread, the one every window of the tests
     ''' runs on (Mono may post Exit's quit message to that thread), while act drives the loaded main
-    ''' form from another thread; ends the program and fails if it still runs 30 s after act.
+    ''' form from another thread; ends the program and fails if it still runs 10 s after act.
     ''' </summary>
     Public Shared Sub RunProgram(ByVal act As Action(Of Mainform))
         Dim driving As Task = Task.Run(Sub()
@@ -54,7 +54,7 @@ Public Class Harness
                                                       End Function)
                                            Try
                                                act(form)
-                                               Assert.True(Eventually(Function() Not ProgramRunning), "The program did not end.")
+                                               Assert.True(SpinWait.SpinUntil(Function() Not ProgramRunning, 10000), "The program did not end.")
                                            Finally
                                                If ProgramRunning Then form.Invoke(Sub() Application.ExitThread())
                                            End Try
