@@ -31,11 +31,12 @@ Public Class Mainform
     End Sub
 
     ''' <summary>
-    ''' Closing is cancelled and the window minimizes to the tray unless DoReallyExit was set first.
+    ''' Closing is cancelled and the window minimizes to the tray unless DoReallyExit was set first
+    ''' or Windows is shutting down.
     ''' Application.Exit also passes through here.
     ''' </summary>
     Private Sub Mainform_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If DoReallyExit Then
+        If DoReallyExit Or e.CloseReason = CloseReason.WindowsShutDown Then
             NotifyIcon1.Dispose()
         Else
             Me.WindowState = FormWindowState.Minimized
@@ -250,6 +251,7 @@ Public Class Mainform
                 Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
                 Dim strfile As String
                 For Each strfile In files
+                    If Directory.Exists(strfile) Then Continue For
                     Dim fileext As String = My.Computer.FileSystem.GetFileInfo(strfile).Extension.ToUpper
                     fileext = fileext.Replace(".", "")
                     Dim kiploc As String = strfile
@@ -293,6 +295,7 @@ Public Class Mainform
 
             End If
         Catch ex As Exception
+            AddLog("ERROR : " & ex.Message)
         End Try
 
     End Sub
@@ -309,6 +312,7 @@ Public Class Mainform
                 Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
                 Dim strfile As String
                 For Each strfile In files
+                    If Directory.Exists(strfile) Then Continue For
                     Dim fileext As String = My.Computer.FileSystem.GetFileInfo(strfile).Extension.ToUpper
                     fileext = fileext.Replace(".", "")
                     Dim kiploc As String = strfile
@@ -345,6 +349,7 @@ Public Class Mainform
                 End If
             End If
         Catch ex As Exception
+            AddLog("ERROR : " & ex.Message)
         End Try
 
     End Sub
@@ -385,7 +390,7 @@ Public Class Mainform
                     ' rounded to whole KB before summing, so three 1500-byte files total 3 KB
                     ' rather than 4.39 KB. If a file is gone, the Catch leaves the previous total
                     ' text unchanged.
-                    Dim filesizetmp As Integer = My.Computer.FileSystem.GetFileInfo(filename).Length()
+                    Dim filesizetmp As Long = My.Computer.FileSystem.GetFileInfo(filename).Length()
                     filesizetmp = Math.Round(filesizetmp / 1024)
                     filesize = filesize + filesizetmp
                 Next
@@ -436,15 +441,15 @@ Public Class Mainform
 
     Private Sub but_reboot_Click(sender As Object, e As EventArgs) Handles but_reboot.Click
         ' device is the one picked by the last RefreshDevice or transfer.
-        device.Reboot()
+        If device IsNot Nothing Then device.Reboot()
     End Sub
 
     Private Sub but_recovery_Click(sender As Object, e As EventArgs) Handles but_recovery.Click
-        device.RebootRecovery()
+        If device IsNot Nothing Then device.RebootRecovery()
     End Sub
 
     Private Sub but_remount_Click(sender As Object, e As EventArgs) Handles but_remount.Click
-        device.FileSystem.RemountSystem(MountType.RW)
+        If device IsNot Nothing Then device.FileSystem.RemountSystem(MountType.RW)
     End Sub
 
     Private Sub but_transfer_Click(sender As Object, e As EventArgs) Handles but_transfer.Click
@@ -686,8 +691,10 @@ Public Class Mainform
                     If chk_autoclear.Checked Then
                         lvi.Remove()
                     Else
+                        RemoveHandler ListViewapk.ItemCheck, AddressOf ListViewapkOptions_ItemCheck
                         lvi.Checked = True
                         ListViewapk.Items.Item(lvi.Index).Checked = True
+                        AddHandler ListViewapk.ItemCheck, AddressOf ListViewapkOptions_ItemCheck
                     End If
                 End If
                 progress_filesdone = progress_filesdone + 1
@@ -706,6 +713,8 @@ Public Class Mainform
             StopTransfer = False
             Return ""
         Catch ex As Exception
+            AddLog("ERROR : " & ex.Message)
+            ShowMessage("ERROR : " & ex.Message)
             Return ""
         End Try
 

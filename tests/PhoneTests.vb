@@ -32,7 +32,13 @@ Public Class PhoneTests
 
     <Fact>
     Public Sub RemountRebootAndRecoveryReachThePhone()
+        SetProp("stub.attached", "0")
         Dim form As Mainform = Loaded()
+        form.but_remount.PerformClick()
+        form.but_reboot.PerformClick()
+        form.but_recovery.PerformClick()
+        SetProp("stub.attached", "1")
+        form.but_refresh.PerformClick()
         form.but_remount.PerformClick()
         Assert.Contains("stub.system=rw", File.ReadAllLines(Path.Combine(Phone, "phone.prop")))
         form.but_reboot.PerformClick()
