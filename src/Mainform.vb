@@ -102,7 +102,7 @@ Public Class Mainform
         Try
             setup_look_n_feel(Mainfrm)
             RefreshDevice()
-            ResfreshDestList()
+            RefreshDestList()
             GetSettings()
             Return ""
         Catch ex As Exception
@@ -110,7 +110,7 @@ Public Class Mainform
             Return ""
         End Try
     End Function
-    Public Function ResfreshDestList()
+    Public Function RefreshDestList()
         Try
             ' destlist.txt sits next to the executable and holds one entry per line. Blank lines
             ' become empty items. If the file is missing, a message box is shown and the current
@@ -471,7 +471,7 @@ Public Class Mainform
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        ResfreshDestList()
+        RefreshDestList()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
