@@ -68,13 +68,13 @@ Public Class Mainform
         End Get
     End Property
 
-    Public Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub Mainform_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         RefreshForm(Me)
 
     End Sub
 
-    Private Sub Form1_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
+    Private Sub Mainform_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
         ' Keeps the log window 5 pixels below the main form as the main form moves.
         log.Location = New Point(Me.Location.X, Me.Location.Y + Me.Height + 5)
     End Sub
@@ -229,7 +229,7 @@ Public Class Mainform
             Return ""
         End Try
     End Function
-    Private Sub ListViewapkOptions_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles ListViewapk.ItemCheck
+    Private Sub ListViewapk_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles ListViewapk.ItemCheck
         Try
             ' Any check change requested through the list is undone by resetting NewValue to
             ' CurrentValue, so the user cannot toggle the boxes.
@@ -691,10 +691,10 @@ Public Class Mainform
                     If chk_autoclear.Checked Then
                         lvi.Remove()
                     Else
-                        RemoveHandler ListViewapk.ItemCheck, AddressOf ListViewapkOptions_ItemCheck
+                        RemoveHandler ListViewapk.ItemCheck, AddressOf ListViewapk_ItemCheck
                         lvi.Checked = True
                         ListViewapk.Items.Item(lvi.Index).Checked = True
-                        AddHandler ListViewapk.ItemCheck, AddressOf ListViewapkOptions_ItemCheck
+                        AddHandler ListViewapk.ItemCheck, AddressOf ListViewapk_ItemCheck
                     End If
                 End If
                 progress_filesdone = progress_filesdone + 1
