@@ -254,8 +254,7 @@ Public Class Mainform
                     If Directory.Exists(strfile) Then Continue For
                     Dim fileext As String = My.Computer.FileSystem.GetFileInfo(strfile).Extension.ToUpper
                     fileext = fileext.Replace(".", "")
-                    Dim kiploc As String = strfile
-                    Dim splitstring As String = kiploc
+                    Dim splitstring As String = strfile
                     Dim separator(0) As Char
                     separator(0) = "\"
                     Dim splitarray() As String
@@ -315,8 +314,7 @@ Public Class Mainform
                     If Directory.Exists(strfile) Then Continue For
                     Dim fileext As String = My.Computer.FileSystem.GetFileInfo(strfile).Extension.ToUpper
                     fileext = fileext.Replace(".", "")
-                    Dim kiploc As String = strfile
-                    Dim splitstring As String = kiploc
+                    Dim splitstring As String = strfile
                     Dim separator(0) As Char
                     separator(0) = "\"
                     Dim splitarray() As String
