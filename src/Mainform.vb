@@ -571,14 +571,14 @@ Public Class Mainform
             End If
             ' Expected order after cleanup: mount point, size, used, free, block size. Index 1 is
             ' total, 2 is used and 3 is free, so with the example above "free" gives "300M".
-            Dim appsArray() As String = txtout.Split(",")
+            Dim dfcolumns() As String = txtout.Split(",")
             Dim space As String = ""
             If freeortotal = "free" Then
-                space = appsArray(3)
+                space = dfcolumns(3)
             ElseIf freeortotal = "total" Then
-                space = appsArray(1)
+                space = dfcolumns(1)
             Else
-                space = appsArray(2)
+                space = dfcolumns(2)
             End If
             ' The dot is replaced by the current culture's decimal separator, so the text converts
             ' to the same number whatever the culture.
@@ -626,7 +626,7 @@ Public Class Mainform
                 Dim selectedapkin As String = lvi.SubItems(0).Text
                 ' In install mode, only names ending in "apk" (any case) are handled. Other items
                 ' are skipped.
-                Dim transfertype As Boolean = selectedapkin.ToLower.EndsWith("apk")
+                Dim isapk As Boolean = selectedapkin.ToLower.EndsWith("apk")
                 Dim splitstring As String = selectedapkin
                 Dim separator(0) As Char
                 separator(0) = "\"
@@ -659,7 +659,7 @@ Public Class Mainform
                     End If
                 End If
                 If rad_apkinstall.Checked Then
-                    If transfertype Then
+                    If isapk Then
                         Dim dest As String = ""
                         If chk_installsystem.Checked Then
                             dest = "system/app"
