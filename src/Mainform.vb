@@ -245,8 +245,6 @@ Public Class Mainform
     Private Sub ListViewapk_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListViewapk.DragDrop
         lab_droptxt.Visible = False
         Try
-            Dim totalsize As Double = 0
-
             If e.Data.GetDataPresent(DataFormats.FileDrop) Then
                 Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
                 Dim strfile As String
@@ -272,7 +270,6 @@ Public Class Mainform
                         filesize = filesize / 1024
                         filesizequalifier = " MB"
                     End If
-                    totalsize = totalsize + filesize
                     Dim roundedsize As Decimal = Decimal.Round(filesize, 2, MidpointRounding.AwayFromZero)
                     ' Column order is relied on elsewhere: 0 is the full path (read back for
                     ' totals and transfers), 1 is the file name, 2 is the size, 3 is the extension
@@ -305,8 +302,6 @@ Public Class Mainform
     Private Sub lab_droptxt_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lab_droptxt.DragDrop
         lab_droptxt.Visible = False
         Try
-            Dim totalsize As Double = 0
-
             If e.Data.GetDataPresent(DataFormats.FileDrop) Then
                 Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
                 Dim strfile As String
@@ -329,7 +324,6 @@ Public Class Mainform
                         filesize = filesize / 1024
                         filesizequalifier = " MB"
                     End If
-                    totalsize = totalsize + filesize
                     Dim roundedsize As Decimal = Decimal.Round(filesize, 2, MidpointRounding.AwayFromZero)
                     Dim li As ListViewItem = New ListViewItem(strfile)
                     li.SubItems.Add(filename)
@@ -376,7 +370,6 @@ Public Class Mainform
 
     Public Function UpdateListTotals()
         Try
-            Dim filesizetotal As String = ""
             Dim filesize As Double = 0
 
             If ListViewapk.Items.Count = 0 Then
@@ -610,8 +603,6 @@ Public Class Mainform
             Dim dev As String = android.ConnectedDevices(0)
             device = android.GetConnectedDevice(dev)
             Dim transferedok As Boolean = False
-            Dim apksystem As String = "user"
-            Dim errormsg As String = ""
             Dim messagestring As String = ""
             progress_totalfiles = ListViewapk.Items.Count
 
@@ -660,9 +651,7 @@ Public Class Mainform
                 End If
                 If rad_apkinstall.Checked Then
                     If isapk Then
-                        Dim dest As String = ""
                         If chk_installsystem.Checked Then
-                            dest = "system/app"
                             ' System installs copy the file straight into /system/app/ instead of
                             ' running an install. This code does not remount /system first; the
                             ' Remount button does that.
@@ -677,11 +666,9 @@ Public Class Mainform
 
                             End If
                         Else
-                            dest = "data/app"
                             transferedok = device.InstallApk(selectedapkin)
                             messagestring = ""
                             AddLog(selectedapkfile & " has been installed")
-                            apksystem = "user"
                         End If
                     End If
                 End If
