@@ -252,11 +252,10 @@ Public Class Mainform
                     If Directory.Exists(strfile) Then Continue For
                     Dim fileext As String = My.Computer.FileSystem.GetFileInfo(strfile).Extension.ToUpper
                     fileext = fileext.Replace(".", "")
-                    Dim splitstring As String = strfile
                     Dim separator(0) As Char
                     separator(0) = "\"
                     Dim splitarray() As String
-                    splitarray = splitstring.Split(separator)
+                    splitarray = strfile.Split(separator)
                     Dim filename As String = splitarray(UBound(splitarray))
 
                     ' The byte count is held as text and converted on each arithmetic step. For
@@ -309,11 +308,10 @@ Public Class Mainform
                     If Directory.Exists(strfile) Then Continue For
                     Dim fileext As String = My.Computer.FileSystem.GetFileInfo(strfile).Extension.ToUpper
                     fileext = fileext.Replace(".", "")
-                    Dim splitstring As String = strfile
                     Dim separator(0) As Char
                     separator(0) = "\"
                     Dim splitarray() As String
-                    splitarray = splitstring.Split(separator)
+                    splitarray = strfile.Split(separator)
                     Dim filename As String = splitarray(UBound(splitarray))
 
                     Dim filesize As String = My.Computer.FileSystem.GetFileInfo(strfile).Length
@@ -618,11 +616,10 @@ Public Class Mainform
                 ' In install mode, only names ending in "apk" (any case) are handled. Other items
                 ' are skipped.
                 Dim isapk As Boolean = selectedapkin.ToLower.EndsWith("apk")
-                Dim splitstring As String = selectedapkin
                 Dim separator(0) As Char
                 separator(0) = "\"
                 Dim splitarray() As String
-                splitarray = splitstring.Split(separator)
+                splitarray = selectedapkin.Split(separator)
                 Dim selectedapkfile As String = splitarray(UBound(splitarray))
 
                 If rad_filetransfer.Checked Then
@@ -634,8 +631,7 @@ Public Class Mainform
                         ' The destination must be an absolute path that the device reports as an
                         ' existing directory.
                         If destination.StartsWith("/") And destination_type = ListingType.DIRECTORY Then
-                            Dim theFileToPush As String = selectedapkin
-                            transferedok = device.PushFile(theFileToPush, destination)
+                            transferedok = device.PushFile(selectedapkin, destination)
                             AddLog(selectedapkfile & " transfer done")
                             messagestring = ""
                         Else
