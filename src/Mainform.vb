@@ -122,8 +122,7 @@ Public Class Mainform
 
                 com_dest.Items.Clear()
                 Do While SR.Peek <> -1
-                    Line = ""
-                    Line = Line + SR.ReadLine()
+                    Line = SR.ReadLine()
                     com_dest.Items.Add(Line)
                 Loop
                 SR.Close()
