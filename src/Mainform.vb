@@ -673,7 +673,6 @@ Public Class Mainform
                     Else
                         RemoveHandler ListViewapk.ItemCheck, AddressOf ListViewapk_ItemCheck
                         lvi.Checked = True
-                        ListViewapk.Items.Item(lvi.Index).Checked = True
                         AddHandler ListViewapk.ItemCheck, AddressOf ListViewapk_ItemCheck
                     End If
                 End If
